@@ -759,9 +759,10 @@ Public Class Form1
 
         ' aryItemHeader must stay in ItemIx order 0 to 12, because field i lands in
         ' strItemData(i). A header missing from the frame yields "", so no value carries over from
-        ' the previous measurement.
+        ' the previous measurement. Fields are read from the text before ETX, so ETX, BCC and CR
+        ' never reach the last value.
         For i = 0 To ItemIx.iOF
-            strRcvTemp = RecGet(aryItemHeader(i), rcvContents, 0, 0)
+            strRcvTemp = RecGet(aryItemHeader(i), Split(rcvContents, ETX)(0), 0, 0)
             rcvData = strRcvTemp
             strItemData(i) = rcvData
         Next i

@@ -49,6 +49,12 @@ Public Class ReceiveTests
             Assert.Equal({"", "-", vbCrLf & "熟成" & vbCrLf & "(調理向き)", "％以下", "", "120", "80"},
                          {f.TextBoxNM.Text, f.TextBoxSF.Text, f.TextBoxOQ.Text, f.LabelFatUnit.Text, f.TextBoxFI.Text,
                           f.TextBoxZE.Text, f.TextBoxZI.Text})
+
+            ' Frames whose BCC is a digit ("8") or "." : the last field must stop at ETX.
+            f.DP6100受信(Frame("NO0006,CD03,OF2"))
+            Assert.Equal(vbCrLf & "鮮魚" & vbCrLf & "(一般鮮度)", f.TextBoxOQ.Text)
+            f.DP6100受信(Frame("NO0010,CD05"))
+            Assert.Equal("マサバ24h", f.TextBoxNM.Text)
         End Using
     End Sub
 
@@ -64,7 +70,7 @@ Public Class ReceiveTests
 
         Dim rows As New List(Of String)
         Using f As Form1 = ShowForm1(True)
-            For Each text As String In {Measurement, "NO0002,CD03", "NO0003,ZE120,ZF110,ZG100,ZH90,ZI80"}
+            For Each text As String In {Measurement, "NO0006,CD03,OF2", "NO0010,CD05", "NO0003,ZE120,ZF110,ZG100,ZH90,ZI80"}
                 f.DP6100受信(Frame(text))
                 rows.Add(f.TextBoxNO.Text & "," & f.TextBoxDate.Text & "," & f.TextBoxTime.Text & ",")
             Next
@@ -73,9 +79,10 @@ Public Class ReceiveTests
         Dim sjis As Text.Encoding = Text.Encoding.GetEncoding("Shift-JIS")
         Assert.Equal({"測定番号,日付,時刻,魚種番号,魚種名,脂肪率(%),インピーダンス(Ω),DFA鮮度,鮮度指数,身質,Type.S 鮮度,",
                       rows(0) & "02,マアジ,12.5,,1,85,2,,",
-                      rows(1) & "03,マアジ24h,,,,,,,"}, IO.File.ReadAllLines(dataCsv, sjis))
+                      rows(1) & "03,マアジ24h,,,,,,2,",
+                      rows(2) & "05,マサバ24h,,,,,,,"}, IO.File.ReadAllLines(dataCsv, sjis))
         Assert.Equal({"測定番号,日付,時刻,2kHz(Ω),5kHz(Ω),20kHz(Ω),50kHz(Ω),100kHz(Ω),",
-                      rows(2) & "120,110,100,90,80,"}, IO.File.ReadAllLines(impCsv, sjis))
+                      rows(3) & "120,110,100,90,80,"}, IO.File.ReadAllLines(impCsv, sjis))
     End Sub
 
     <Fact>
