@@ -761,8 +761,9 @@ Public Class Form1
         ' strItemData(i). A header missing from the frame yields "", so no value carries over from
         ' the previous measurement. Fields are read from the text before ETX, so ETX, BCC and CR
         ' never reach the last value.
+        Dim rcvText As String = Split(rcvContents, ETX)(0)
         For i = 0 To ItemIx.iOF
-            strRcvTemp = RecGet(aryItemHeader(i), Split(rcvContents, ETX)(0), 0, 0)
+            strRcvTemp = RecGet(aryItemHeader(i), rcvText, 0, 0)
             rcvData = strRcvTemp
             strItemData(i) = rcvData
         Next i
