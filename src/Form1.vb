@@ -773,10 +773,10 @@ Public Class Form1
         '    
         strItemData(ItemIx.iTime) = p1.ToString("HH:mm:ss")
         ''魚名を付ける。
-        If strItemData(ItemIx.iCD) <> "" Then
-            ' CD must be numeric, since CInt raises on text. Codes 1 to FishCdMax map to
-            ' aryFishName(code - 1): code 2 gives index 1, "マアジ". Zero, negative codes and codes
-            ' above 68 give an empty name.
+        If IsNumeric(strItemData(ItemIx.iCD)) Then
+            ' Only a numeric CD reaches CInt, which raises on text. Codes 1 to FishCdMax map to
+            ' aryFishName(code - 1): code 2 gives index 1, "マアジ". Zero, negative codes, codes
+            ' above 68 and a CD that is empty or not numeric give an empty name.
             Dim fs As Integer = CInt(strItemData(ItemIx.iCD))
             If fs > 0 And fs <= FishCdMax Then
                 strItemData(ItemIx.iName) = aryFishName(fs - 1)

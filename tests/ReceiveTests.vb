@@ -55,6 +55,10 @@ Public Class ReceiveTests
             Assert.Equal(vbCrLf & "鮮魚" & vbCrLf & "(一般鮮度)", f.TextBoxOQ.Text)
             f.DP6100受信(Frame("NO0010,CD05"))
             Assert.Equal("マサバ24h", f.TextBoxNM.Text)
+
+            ' A CD that is not numeric shows as it came, with no fish name.
+            f.DP6100受信(Frame("NO0011,CD2A1"))
+            Assert.Equal({"0011", "2A1", ""}, {f.TextBoxNO.Text, f.TextBoxCD.Text, f.TextBoxNM.Text})
         End Using
     End Sub
 
