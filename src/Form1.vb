@@ -130,9 +130,9 @@ Public Class Form1
     Private Const ItemRcvMax As Integer = 13
     Private Const ItemMax As Integer = 12
     ''' <summary>
-    ''' 16 slots, for ItemIx 0 to 15.
+    ''' One slot for each ItemIx.
     ''' </summary>
-    Private strItemData(15) As String
+    Private strItemData(ItemIx.iName) As String
 
     Private Const FishCdMax As Integer = 68
     Private aryFishName() As String = {
@@ -223,22 +223,20 @@ Public Class Form1
     "Type.S 鮮度"
     }
     ''' <summary>
-    ''' Each entry is a strItemData index, matched by position to aryCsvDataName. ItemRcvMax,
-    ''' CsvDataMax and ItemMax appear here only for their values: 13 = iDate, 11 = iOQ, 12 = iOF.
-    ''' The row is therefore NO, date, time, CD, name, BP, ZI, SF, FI, OQ, OF.
+    ''' Each entry is a strItemData index, matched by position to aryCsvDataName.
     ''' </summary>
     Private aryCsvDataItem() As Integer = {
-    0,
-    ItemRcvMax,
-    14,
-    1,
-    15,
-    2,
-    7,
-    8,
-    9,
-    CsvDataMax,
-    ItemMax
+    ItemIx.iNo,
+    ItemIx.iDate,
+    ItemIx.iTime,
+    ItemIx.iCD,
+    ItemIx.iName,
+    ItemIx.iBP,
+    ItemIx.iZI,
+    ItemIx.iSF,
+    ItemIx.iFI,
+    ItemIx.iOQ,
+    ItemIx.iOF
     }
     ''' <summary>
     ''' Must equal the entry count of aryCsvDataName and aryCsvDataItem (11), because CsvOut reads
@@ -261,14 +259,14 @@ Public Class Form1
     ''' Positions match aryCsvImpName: NO, date and time, then ZE through ZI.
     ''' </summary>
     Private aryCsvImpItem() As Integer = {
-    0,
-    ItemRcvMax,
-    14,
-    3,
-    4,
-    5,
-    6,
-    7
+    ItemIx.iNo,
+    ItemIx.iDate,
+    ItemIx.iTime,
+    ItemIx.iZE,
+    ItemIx.iZF,
+    ItemIx.iZG,
+    ItemIx.iZH,
+    ItemIx.iZI
     }
     ''' <summary>
     ''' Must equal the entry count of aryCsvImpName and aryCsvImpItem (8).
