@@ -369,15 +369,15 @@ Public Class Form1
         If strItemData(ItemIx.iOF) <> "" Then
             Select Case strItemData(ItemIx.iOF)
                 Case "1"
-                    TextBoxOQ.Text = Chr(&HD) & Chr(&HA) & "生鮮魚" & Chr(&HD) & Chr(&HA) & "(鮮度良好)"
+                    TextBoxOQ.Text = vbCrLf & "生鮮魚" & vbCrLf & "(鮮度良好)"
                 Case "2"
-                    TextBoxOQ.Text = Chr(&HD) & Chr(&HA) & "鮮魚" & Chr(&HD) & Chr(&HA) & "(一般鮮度)"
+                    TextBoxOQ.Text = vbCrLf & "鮮魚" & vbCrLf & "(一般鮮度)"
                 Case "3"
-                    TextBoxOQ.Text = Chr(&HD) & Chr(&HA) & "熟成" & Chr(&HD) & Chr(&HA) & "(調理向き)"
+                    TextBoxOQ.Text = vbCrLf & "熟成" & vbCrLf & "(調理向き)"
                 Case "4"
-                    TextBoxOQ.Text = Chr(&HD) & Chr(&HA) & "解凍品" & Chr(&HD) & Chr(&HA) & " "
+                    TextBoxOQ.Text = vbCrLf & "解凍品" & vbCrLf & " "
                 Case Else
-                    TextBoxOQ.Text = Chr(&HD) & Chr(&HA) & "測定ｴﾗｰ" & Chr(&HD) & Chr(&HA) & " "
+                    TextBoxOQ.Text = vbCrLf & "測定ｴﾗｰ" & vbCrLf & " "
             End Select
         End If
 
@@ -812,11 +812,6 @@ Public Class Form1
     ''' </summary>
     Public Function 受信文字列検査(ByVal 文字列 As String) As Integer
 
-
-        Const SOH As String = Chr(&H1)
-        Const STX As String = Chr(&H2)
-        Const ETX As String = Chr(&H3)
-        Const CR As String = Chr(&HD)
 
         ''１） SOH があるか？
         If Mid(文字列, 1, 1) <> SOH _
