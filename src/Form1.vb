@@ -466,7 +466,7 @@ Public Class Form1
 
         Using Dialog1 As New Dialog1()
 
-            Dialog1.workParam = (paramData)
+            Dialog1.workParam = paramData
 
             Dim r As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[^\d]")
 
@@ -481,7 +481,7 @@ Public Class Form1
 
             If Dialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                paramData = (Dialog1.workParam)
+                paramData = Dialog1.workParam
                 If Not paramData.WriteParameter() Then
                     MsgText.Text = paramData.errMessage
                 End If
@@ -632,10 +632,7 @@ Public Class Form1
             While (Me.SerialPort1.BytesToRead > 0) '受信データがある間繰り返し
                 ' Each byte becomes one character through Chr. If a read fails, the bytes gathered
                 ' so far are still parsed.
-                Dim i As Byte = CByte(SerialPort1.ReadByte()) '1バイト受信
-
-                Dim j As String = Chr(i)
-                Me.InputBuf &= j
+                Me.InputBuf &= Chr(SerialPort1.ReadByte()) '1バイト受信
             End While
 
         Catch ex As Exception
@@ -749,8 +746,6 @@ Public Class Form1
     Private Sub 解釈()
 
         Dim i As Integer
-        Dim strRcvTemp As String
-        Dim rcvData As String
 
 
         Dim p1 As DateTime = DateTime.Now
@@ -761,9 +756,7 @@ Public Class Form1
         ' never reach the last value.
         Dim rcvText As String = Split(rcvContents, ETX)(0)
         For i = 0 To ItemIx.iOF
-            strRcvTemp = RecGet(aryItemHeader(i), rcvText, 0, 0)
-            rcvData = strRcvTemp
-            strItemData(i) = rcvData
+            strItemData(i) = RecGet(aryItemHeader(i), rcvText, 0, 0)
         Next i
 
         ' Date and time come from the PC clock at parse time.
@@ -889,7 +882,6 @@ Public Class Form1
         ' Buf wins, even inside another field's value.
         i = InStr(1, Buf, DatHed, CompareMethod.Text)
         If (i = 0) Then
-            RecGet = ""
             Return ""
         End If
         ' Skips the two header characters, so i points at the first character of the value.
@@ -1035,7 +1027,7 @@ Public Class Form1
 
             Catch ex As Exception
 
-                DispMessage((ex.Message))
+                DispMessage(ex.Message)
 
                 ' If the header cannot be written, the data row is skipped as well.
                 Return
@@ -1072,7 +1064,7 @@ Public Class Form1
 
         Catch ex As Exception
 
-            DispMessage((ex.Message))
+            DispMessage(ex.Message)
 
             Return
         End Try
@@ -1139,8 +1131,8 @@ Public Class Form1
         Dim r() As Integer
         Dim c() As Integer
 
-        r = (TableLayoutPanel1.GetRowHeights())
-        c = (TableLayoutPanel1.GetColumnWidths())
+        r = TableLayoutPanel1.GetRowHeights()
+        c = TableLayoutPanel1.GetColumnWidths()
 
         If r.Length >= 5 And c.Length >= 5 Then
 
