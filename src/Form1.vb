@@ -748,7 +748,7 @@ Public Class Form1
         Dim i As Integer
 
 
-        Dim p1 As DateTime = DateTime.Now
+        Dim rcvTime As DateTime = DateTime.Now
 
         ' aryItemHeader must stay in ItemIx order 0 to 12, because field i lands in
         ' strItemData(i). A header missing from the frame yields "", so no value carries over from
@@ -760,9 +760,9 @@ Public Class Form1
         Next i
 
         ' Date and time come from the PC clock at parse time.
-        strItemData(ItemIx.iDate) = p1.ToString("yyyy/MM/dd")
+        strItemData(ItemIx.iDate) = rcvTime.ToString("yyyy/MM/dd")
         '    
-        strItemData(ItemIx.iTime) = p1.ToString("HH:mm:ss")
+        strItemData(ItemIx.iTime) = rcvTime.ToString("HH:mm:ss")
         ''魚名を付ける。
         If IsNumeric(strItemData(ItemIx.iCD)) Then
             ' Only a numeric CD reaches CInt, which raises on text. Codes 1 to FishCdMax map to

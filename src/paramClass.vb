@@ -394,20 +394,20 @@ Public Class paramClass
 
 	Public Sub New()
 		Dim ExeAsm As System.Reflection.Assembly
-		Dim strTmp As String
-		Dim filePath As String
+		Dim strExeFolder As String
+		Dim strDesktopFolder As String
 
 		ExeAsm = Reflection.Assembly.GetExecutingAssembly()
-		strTmp = Path.GetDirectoryName(ExeAsm.Location)
-		filePath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+		strExeFolder = Path.GetDirectoryName(ExeAsm.Location)
+		strDesktopFolder = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
 
 		' Swaps the extension of the executable's path, so C:\app\Tool.exe gives
 		' C:\app\Tool.config.
 		strConfigPath = Path.ChangeExtension(ExeAsm.Location, ".config")
 		' The temp file sits in the program folder, so writing needs write access there.
-		strTmpConfigPath = strTmp & "\tmp.config"
-		strDataCsvPath = filePath & "\FishAnalyzerData.csv"
-		strImpCsvPath = filePath & "\FishAnalyzerImp.csv"
+		strTmpConfigPath = strExeFolder & "\tmp.config"
+		strDataCsvPath = strDesktopFolder & "\FishAnalyzerData.csv"
+		strImpCsvPath = strDesktopFolder & "\FishAnalyzerImp.csv"
 		strTextPath = Path.ChangeExtension(ExeAsm.Location, ".txt")
 	End Sub
 End Class
