@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 7 to 10: the settings dialog, reconnect and exit from the menu, and the pin status.
+''' The settings dialog, reconnect and exit from the menu, and the pin status.
 ''' </summary>
 Public Class MenuTests
 

@@ -1,6 +1,5 @@
 ''' <summary>
-''' Jobs 4, 5 and 6 (receive, show and write a measurement) through DP6100受信, and jobs 11 and 12
-''' (the frame check and RecGet).
+''' Receiving, showing and writing a measurement through DP6100受信, the frame check and RecGet.
 ''' </summary>
 Public Class ReceiveTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1 (start), jobs 2 and 3 (the CSV question and button), and paramClass's rules.
+''' The start, the CSV question and button, and paramClass's rules.
 ''' </summary>
 Public Class StartTests
 
