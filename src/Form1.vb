@@ -125,11 +125,6 @@ Public Class Form1
     "OF"
     }
     ''' <summary>
-    ''' The number of headers in aryItemHeader, which is also the value of ItemIx.iDate.
-    ''' </summary>
-    Private Const ItemRcvMax As Integer = 13
-    Private Const ItemMax As Integer = 12
-    ''' <summary>
     ''' One slot for each ItemIx.
     ''' </summary>
     Private strItemData(ItemIx.iName) As String
